@@ -188,9 +188,12 @@ Public Class ExcelColumns
     ''' <remarks></remarks>
     Private Sub txtColumnLetter2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtColumnLetter2.TextChanged
         ' A letter that is not found or holds a quote makes GetColumn return Nothing. CLng turns
-        ' that into 0, so the selection is cleared to -1. A found index must fit the list filled
-        ' for the chosen version.
+        ' that into 0, so the selection is cleared to -1. So is it for a found index beyond the
+        ' list filled for the chosen version.
         Dim index As Integer = CLng(GetColumn("letter", txtColumnLetter2.Text.ToUpper))
+        If index > lstColumnIndex2.Items.Count Then
+            index = 0
+        End If
         lstColumnIndex2.SelectedIndex = index - 1
     End Sub
 
@@ -225,9 +228,13 @@ Public Class ExcelColumns
                 getBy = "index"
         End Select
 
+        ' A lookup made before the file is generated finds nothing.
+        If Not File.Exists(FILE_OUTPUT) Then
+            Return columnValue
+        End If
+
         Dim doc As XmlDocument = New XmlDocument
-        ' The file is read again on every lookup. A lookup made before the file exists raises an
-        ' exception from Load.
+        ' The file is read again on every lookup.
         doc.Load(FILE_OUTPUT)
 
         Dim root As XmlElement = doc.DocumentElement

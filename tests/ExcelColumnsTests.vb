@@ -100,8 +100,11 @@ Public Class ExcelColumnsTests
     Public Sub ChoosingAnIndexShowsItsLetter()
         Using form As ExcelColumns = OpenForm()
             form.lstExcelVersion.SelectedIndex = 0
-            Generate(form)
+            File.Delete(ColumnsFile)
+            form.lstColumnIndex1.SelectedIndex = 0
+            Assert.Equal("", form.txtColumnLetter1.Text)
 
+            Generate(form)
             form.lstColumnIndex1.SelectedIndex = 27
             Assert.Equal("AB", form.txtColumnLetter1.Text)
         End Using
@@ -124,6 +127,13 @@ Public Class ExcelColumnsTests
 
             form.txtColumnLetter2.Text = "A"
             form.txtColumnLetter2.Text = "A'"
+            Assert.Equal(-1, form.lstColumnIndex2.SelectedIndex)
+
+            ' In the Excel 2007 file, but beyond the Excel 2003 list.
+            form.lstExcelVersion.SelectedIndex = 1
+            Generate(form)
+            form.lstExcelVersion.SelectedIndex = 0
+            form.txtColumnLetter2.Text = "IW"
             Assert.Equal(-1, form.lstColumnIndex2.SelectedIndex)
         End Using
     End Sub
