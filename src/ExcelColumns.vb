@@ -218,7 +218,7 @@ Public Class ExcelColumns
         'Example:
         'column[@index='8']
         '<column index="8" letter="H" />
-        Dim x As String = String.Format("column[@{0}='{1}']", by, value)
+        Dim xpath As String = String.Format("column[@{0}='{1}']", by, value)
 
         'This opens up the input to specify which in which value is to be grabbed. Once entered, it throws exception
         Select Case by
@@ -238,7 +238,7 @@ Public Class ExcelColumns
         doc.Load(FILE_OUTPUT)
 
         Dim root As XmlElement = doc.DocumentElement
-        Dim node As XmlNode = root.SelectSingleNode(x)
+        Dim node As XmlNode = root.SelectSingleNode(xpath)
 
         If node IsNot Nothing Then
             columnValue = node.Attributes(getBy).InnerText
