@@ -86,8 +86,7 @@ Public Class ExcelColumns
         settings.Encoding = Encoding.UTF8
         settings.Indent = True
         settings.NewLineOnAttributes = False
-        ' Chr(9) indents with tabs.
-        settings.IndentChars = Chr(9)
+        settings.IndentChars = vbTab
 
         Try
             ' Create replaces any columns.xml already beside the program.
